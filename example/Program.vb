@@ -12,11 +12,9 @@ Module Program
                 Coded(test, NameOf(test.Test_1_CodedStep)),
                 ("Connect to the pop-up",
                  Sub()
-                     Dim clock = Stopwatch.StartNew()
-                     Do While manager.ActiveBrowser Is opener
-                         If clock.ElapsedMilliseconds >= 10000 Then Throw New TimeoutException("No pop-up opened within 10000 ms")
-                         Thread.Sleep(100)
-                     Loop
+                     If Not SpinWait.SpinUntil(Function() manager.ActiveBrowser IsNot opener, 10000) Then
+                         Throw New TimeoutException("No pop-up opened within 10000 ms")
+                     End If
                  End Sub),
                 ("Click 'CmdNextSubmit' on IdentificationPage", Sub() test.Pages.IdentificationPage.CmdNextSubmit.Click()),
                 ("Click 'CmdNextSubmit' on EquipmentPage", Sub() test.Pages.EquipmentPage.CmdNextSubmit.Click()),

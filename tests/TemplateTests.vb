@@ -21,7 +21,9 @@ Public Class TemplateTests
     <Fact>
     Public Sub Job1_TradeInValueOpensThePopupAsTheActiveBrowser()
         Open("ford.html")
+        Dim opener = Manager.Current.ActiveBrowser
         _test.Test_1_CodedStep()
+        Assert.True(SpinWait.SpinUntil(Function() Manager.Current.ActiveBrowser IsNot opener, 10000))
         _test.Pages.IdentificationPage.CmdNextSubmit.Wait.ForExists(5000)
     End Sub
 
