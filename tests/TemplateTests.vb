@@ -1,4 +1,4 @@
-' The jobs of ../shared/JOBS.md, played through the test class as the runner builds it, on the stand-in site.
+' The template's steps and page objects, played through the test class as the runner builds it, on the stand-in site.
 Public Class BrowserFixture
     Implements IDisposable
 
@@ -19,7 +19,7 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
-    Public Sub Job1_TradeInValueOpensThePopupAsTheActiveBrowser()
+    Public Sub TradeInValueOpensThePopupAsTheActiveBrowser()
         Open("ford.html")
         Dim opener = Manager.Current.ActiveBrowser
         _test.Test_1_CodedStep()
@@ -28,7 +28,7 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
-    Public Sub Job2_PhoneStepsTypeAreaCodeAndPrefix()
+    Public Sub PhoneStepsTypeAreaCodeAndPrefix()
         Open("contact.html")
         _test.NonModal_Popup_Template_CodedStep2()
         _test.NonModal_Popup_Template_CodedStep()
@@ -37,7 +37,7 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
-    Public Sub Job3_VerifyFailsOnTheAssertionOnlyWhileThePhoneMessageShows()
+    Public Sub VerifyFailsOnTheAssertionOnlyWhileThePhoneMessageShows()
         Open("contact.html")
         _test.NonModal_Popup_Template_CodedStep2()
         _test.NonModal_Popup_Template_CodedStep()
@@ -49,7 +49,7 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
-    Public Sub Job4_EveryPropertyOfEveryPageFindsItsElement()
+    Public Sub EveryPropertyOfEveryPageFindsItsElement()
         Dim files As New Dictionary(Of String, String) From {
             {"FordCarsSUVsTrucks", "ford"}, {"IdentificationPage", "identification"},
             {"EquipmentPage", "equipment"}, {"YourVehicleCondition", "condition"}}
@@ -63,7 +63,7 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
-    Public Sub Job4_AnElementThatNeverComesTimesOutNamingItsExpression()
+    Public Sub AnElementThatNeverComesTimesOutNamingItsExpression()
         Open("ford.html")
         Dim ex = Assert.Throws(Of TimeoutException)(AddressOf _test.NonModal_Popup_Template_CodedStep1)
         Assert.Contains("id=lblPhone1Msg", ex.Message)
